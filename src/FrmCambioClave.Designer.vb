@@ -131,7 +131,7 @@ Partial Class FrmCambioClave
         '
         Me.BtnAceptar.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.BtnAceptar.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
-        Me.BtnAceptar.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.BtnAceptar.DialogResult = System.Windows.Forms.DialogResult.None
         Me.BtnAceptar.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.BtnAceptar.Image = CType(resources.GetObject("BtnAceptar.Image"), System.Drawing.Image)
         Me.BtnAceptar.ImageAlign = System.Drawing.ContentAlignment.TopCenter

@@ -79,6 +79,8 @@ Public Class FrmCambioClave
 
         Dim rdo As DialogResult
         Dim lQuery As String
+        ' Kept so that a failed attempt leaves the connection string as Load made it.
+        Dim lCadenaConexionInicial As String = pCadenaConexion
 
         If TexContraseñaActual.Text <> "" Then
             ' Syntax is new password, then old one. The old password must also go into the
@@ -138,6 +140,8 @@ Public Class FrmCambioClave
         Catch ex As Exception
             ' The dialog stays open, so the user can retry after a wrong current password or a
             ' locked file.
+            lConexionAux.Close()
+            pCadenaConexion = lCadenaConexionInicial
             MsgBox(ex.Message)
             LabUnMomento.Visible = False
             Cursor = Cursors.Default

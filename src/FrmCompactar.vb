@@ -65,7 +65,8 @@ Public Class FrmCompactar
         Dim errmsg As String
         errmsg = ""
 
-        basCompactador.clave = "CLAVE_BASE_DATOS"
+        ' The built-in password is used only when no other was given.
+        If basCompactador.clave = "" Then basCompactador.clave = "CLAVE_BASE_DATOS"
         PanOculto.Visible = True
         Me.PanOculto.BringToFront()
         ' DoEvents lets the panel paint before CompactarBD holds the UI thread.
@@ -74,10 +75,11 @@ Public Class FrmCompactar
         Application.DoEvents()
         LabTitulo.Text = "Compactando..."
         If basCompactador.CompactarBD(basCompactador.ruta, basCompactador.BaseDatos, basCompactador.clave, False, errmsg) Then
-            ' The panel starts red, so a failure keeps red behind the error text.
             PanOculto.BackColor = Color.Green
             LabTitulo.Text = "La compactación se ha realizado con éxito."
         Else
+            ' A failure shows red behind the error text, even after an earlier success.
+            PanOculto.BackColor = Color.FromArgb(192, 0, 0)
             LabTitulo.Text = errmsg
         End If
 

@@ -113,8 +113,8 @@ Module basCompactador
                     ' run the same day. The catch then returns False.
                     My.Computer.FileSystem.RenameFile(rutaBDDestino, nomArchivoDestinoAnio)
                 Else
-                    If System.IO.File.Exists(strRuta & prefijo & "_" & strBaseDatos) Then
-                        Try : My.Computer.FileSystem.DeleteFile(strRuta & prefijo & "_" & strBaseDatos, UIOption.OnlyErrorDialogs, RecycleOption.SendToRecycleBin, UICancelOption.DoNothing) : Catch ex As Exception : End Try
+                    If System.IO.File.Exists(strRuta & prefijo & "_" & nomArchivoDestinoAnio) Then
+                        Try : My.Computer.FileSystem.DeleteFile(strRuta & prefijo & "_" & nomArchivoDestinoAnio, UIOption.OnlyErrorDialogs, RecycleOption.SendToRecycleBin, UICancelOption.DoNothing) : Catch ex As Exception : End Try
                     End If
                     My.Computer.FileSystem.CopyFile(rutaBDDestino, strRuta & prefijo & "_" & nomArchivoDestinoAnio)
                     My.Computer.FileSystem.RenameFile(rutaBDDestino, nomArchivoDestinoAnio)

@@ -69,9 +69,12 @@ Public Class CompactadorTests
         Dim carpeta As String = NuevaCarpeta()
         Preparar(carpeta, "Gestion.accdb")
         basCompactador.BaseDatos = "Gestion.accdb"
+        ' A password already given is the one the window compacts with.
+        basCompactador.clave = "otra"
         Using frm As New FrmCompactar()
             frm.Show()
             frm.BtnCompactar.PerformClick()
+            Assert.Equal("otra", basCompactador.clave)
             Assert.Equal(Color.Green, frm.PanOculto.BackColor)
             Assert.Equal("La compactación se ha realizado con éxito.", frm.LabTitulo.Text)
         End Using
