@@ -19,11 +19,11 @@ Module basCompactador
                         ruta = x.Remove(0, Mid(x, 1, InStr(1, x, "=", CompareMethod.Binary)).ToLower.Length)
                         ' "@" stands for a space, so a folder containing spaces can be passed as
                         ' one argument.
-                        Ruta = Ruta.Replace("@", " ")
+                        ruta = ruta.Replace("@", " ")
                         ' The trailing backslash is required because the database path and the log
                         ' path are built by plain concatenation.
-                        If Mid(ruta, Ruta.Length, 1) <> "\" Then
-                            Ruta &= "\"
+                        If Mid(ruta, ruta.Length, 1) <> "\" Then
+                            ruta &= "\"
                         End If
                     Case "/basedatos="
                         BaseDatos = x.Remove(0, Mid(x, 1, InStr(1, x, "=", CompareMethod.Binary)).ToLower.Length)
@@ -134,9 +134,9 @@ Module basCompactador
 
     Private Sub SalvarLog(ByVal LogTxt As String)
         Try
-            ' Uses the module-level Ruta, not strRuta. The log is appended, and write failures are
+            ' Uses the module-level ruta, not strRuta. The log is appended, and write failures are
             ' swallowed so logging never changes the result.
-            Dim Archivo As New System.IO.StreamWriter(Ruta & "Compactador2012.txt", True)
+            Dim Archivo As New System.IO.StreamWriter(ruta & "Compactador2012.txt", True)
             Archivo.WriteLine(Now.ToString & vbTab & LogTxt)
             Archivo.Close()
         Catch ex As Exception
