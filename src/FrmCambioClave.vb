@@ -77,7 +77,6 @@ Public Class FrmCambioClave
 
         ContraseñaNueva = TexContraseñaNueva.Text
 
-        Dim rdo As DialogResult
         Dim lQuery As String
         ' Kept so that a failed attempt leaves the connection string as Load made it.
         Dim lCadenaConexionInicial As String = pCadenaConexion
@@ -156,9 +155,9 @@ Public Class FrmCambioClave
         Application.DoEvents()
         Application.DoEvents()
 
-        rdo = MsgBox("La contraseña se ha cambiado con éxito.", vbInformation, "Felicidades")
+        MsgBox("La contraseña se ha cambiado con éxito.", vbInformation, "Felicidades")
 
-        rdo = MsgBox("Ahora se va a cerar el programa.", vbInformation, "Atención")
+        MsgBox("Ahora se va a cerar el programa.", vbInformation, "Atención")
 
         End
 

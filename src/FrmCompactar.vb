@@ -12,7 +12,7 @@ Public Class FrmCompactar
             Dim elem As String
             ' Only the key is lowercased for matching; each value is cut from the original item,
             ' so its case is kept.
-            ValorTemp = item.ToLower.ToString
+            ValorTemp = item.ToLower
             ' elem is the text up to and including the first "=". An argument with no "=" gives an
             ' empty elem, matches no case and is ignored.
             elem = Mid(ValorTemp, 1, InStr(1, ValorTemp, "=", vbBinaryCompare))

@@ -120,7 +120,6 @@ Module basCompactador
                     My.Computer.FileSystem.RenameFile(rutaBDDestino, nomArchivoDestinoAnio)
                 End If
             End If
-            CompactarBD = True
             RetornoStr = ""
             SalvarLog("¡Compactado OK: " & rutaBD)
             Return True
