@@ -94,14 +94,9 @@ Public Class FrmCompactar
     End Sub
 
     Private Sub FrmCompactar_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim punto As New Point
-
         PanOculto.Width = Me.ClientRectangle.Width
         PanOculto.Height = Me.ClientRectangle.Height
-        punto.X = (Me.Width - PanOculto.Width) / 2
-        punto.Y = (Me.Height - PanOculto.Height) / 2
-        PanOculto.Location = punto
-        ' The panel ends at (0,0), covering the client area.
+        ' The panel covers the client area.
         PanOculto.Location = New Point(0, 0)
 
         ' An empty BaseDatos means no file came from the command line, so the user must browse.
